@@ -138,31 +138,34 @@ Public Class Form1Tests
         Assert.True(WaitFor(Function() form.pb_idle.Value = 0))
     End Sub
 
+    ' Leaves the pointer still at (500, 400), starts the mover and returns where its first move
+    ' puts the pointer.
+    Private Function FirstMove(idletime As Integer, movepixel As Integer, vertically As Boolean) As Point
+        Dim still As New Point(500, 400)
+        Cursor.Position = still
+        StartMover(idletime, movepixel, vertically)
+        Assert.True(WaitFor(Function() Cursor.Position <> still))
+        Return Cursor.Position
+    End Function
+
     <Fact>
     Public Sub IdlePointer_IsNudgedVertically()
-        Cursor.Position = New Point(500, 400)
-        StartMover(1, 10, True)
-        Assert.True(WaitFor(Function() Cursor.Position <> New Point(500, 400)))
-        Assert.Equal(500, Cursor.Position.X)
-        Assert.Equal(10, Math.Abs(Cursor.Position.Y - 400))
+        Dim moved As Point = FirstMove(1, 10, True)
+        Assert.Equal(500, moved.X)
+        Assert.Equal(10, Math.Abs(moved.Y - 400))
     End Sub
 
     <Fact>
     Public Sub IdlePointer_IsNudgedDiagonallyByHalfThePixels()
-        Cursor.Position = New Point(500, 400)
-        StartMover(1, 10, False)
-        Assert.True(WaitFor(Function() Cursor.Position <> New Point(500, 400)))
-        Assert.Equal(5, Math.Abs(Cursor.Position.X - 500))
-        Assert.Equal(Cursor.Position.X - 500, Cursor.Position.Y - 400)
+        Dim moved As Point = FirstMove(1, 10, False)
+        Assert.Equal(5, Math.Abs(moved.X - 500))
+        Assert.Equal(moved.X - 500, moved.Y - 400)
     End Sub
 
     <Fact>
     Public Sub PointerTheNudgeCannotMove_JumpsToTheFixedPoint()
         ' One pixel diagonally is 0 on each axis, so only the jump moves the pointer.
-        Cursor.Position = New Point(500, 400)
-        StartMover(1, 1, False)
-        Assert.True(WaitFor(Function() Cursor.Position <> New Point(500, 400)))
-        Assert.Equal(New Point(300, 300), Cursor.Position)
+        Assert.Equal(New Point(300, 300), FirstMove(1, 1, False))
     End Sub
 
     <Fact>
