@@ -175,7 +175,9 @@ Public Class Form1
     'My Personal Code about the registry
     Public Shared Sub SaveProperty(keyName As String, value As Object)
         Try
-            Registry.CurrentUser.CreateSubKey("SOFTWARE\SampleDev\AutoMouseMover").SetValue(keyName, value)
+            Using key As RegistryKey = Registry.CurrentUser.CreateSubKey("SOFTWARE\SampleDev\AutoMouseMover")
+                key.SetValue(keyName, value)
+            End Using
         Catch
         End Try
     End Sub
@@ -184,7 +186,9 @@ Public Class Form1
         Try
             Dim outp As Object
             ' CreateSubKey also creates the key when it is absent. Any error returns the default.
-            outp = Registry.CurrentUser.CreateSubKey("SOFTWARE\SampleDev\AutoMouseMover").GetValue(keyName, defaultValue)
+            Using key As RegistryKey = Registry.CurrentUser.CreateSubKey("SOFTWARE\SampleDev\AutoMouseMover")
+                outp = key.GetValue(keyName, defaultValue)
+            End Using
             Return outp
         Catch
             Return defaultValue
