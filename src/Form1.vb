@@ -54,7 +54,7 @@ Public Class Form1
     Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick
         ' Rnd returns a value in [0, 1), so x is 1 or 2, picking the direction of the nudge.
         Dim x As Integer = Int(Rnd() * 2 + 1)
-        Dim l As Long = GetCursorPos(mousepos)
+        GetCursorPos(mousepos)
 
         ' Timer1 ticks every 1000 ms, so counter is the number of seconds the pointer has stayed
         ' put. Any change resets it to 0.
