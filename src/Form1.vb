@@ -4,7 +4,7 @@ Imports WindowsAPI
 Public Class Form1
 
     Private mousepos As Point
-    Private tmp As String = 0
+    Private lastpos As String = 0
     Private counter As Integer = 0
     Private active As Boolean = False
 
@@ -58,7 +58,7 @@ Public Class Form1
 
         ' Timer1 ticks every 1000 ms, so counter is the number of seconds the pointer has stayed
         ' put. Any change resets it to 0.
-        If tmp = mousepos.X & mousepos.Y Then
+        If lastpos = mousepos.X & mousepos.Y Then
             counter = counter + 1
         Else
             counter = 0
@@ -73,7 +73,7 @@ Public Class Form1
 
         ' Stored only after the comparison, so the next tick compares against this tick's
         ' position.
-        tmp = mousepos.X & mousepos.Y
+        lastpos = mousepos.X & mousepos.Y
 
         If counter >= num_idletime.Value Then
             If cb_movevertically.Checked = True Then
