@@ -52,8 +52,8 @@ Public Class Form1
 
 
     Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick
-        ' Rnd returns a value in [0, 1), so x is 1 or 2, picking the direction of the nudge.
-        Dim x As Integer = Int(Rnd() * 2 + 1)
+        ' Rnd returns a value in [0, 1), so direction is 1 or 2, picking which way the nudge goes.
+        Dim direction As Integer = Int(Rnd() * 2 + 1)
         GetCursorPos(mousepos)
 
         ' Timer1 ticks every 1000 ms, so counter is the number of seconds the pointer has stayed
@@ -77,13 +77,13 @@ Public Class Form1
 
         If counter >= num_idletime.Value Then
             If cb_movevertically.Checked = True Then
-                If x = 1 Then
+                If direction = 1 Then
                     Mouse.Move(mousepos.X, mousepos.Y + num_movepixel.Value)
                 Else
                     Mouse.Move(mousepos.X, mousepos.Y - num_movepixel.Value)
                 End If
             Else
-                If x = 1 Then
+                If direction = 1 Then
                     ' Each axis moves half the pixel count, using integer division. For example,
                     ' 10 gives 5 and 5, while 1 gives 0 and 0.
                     Mouse.Move(mousepos.X + Convert.ToInt64(num_movepixel.Value) \ 2, mousepos.Y + Convert.ToInt64(num_movepixel.Value) \ 2)
