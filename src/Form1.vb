@@ -86,9 +86,9 @@ Public Class Form1
                 If direction = 1 Then
                     ' Each axis moves half the pixel count, using integer division. For example,
                     ' 10 gives 5 and 5, while 1 gives 0 and 0.
-                    Mouse.Move(mousepos.X + Convert.ToInt64(num_movepixel.Value) \ 2, mousepos.Y + Convert.ToInt64(num_movepixel.Value) \ 2)
+                    Mouse.Move(mousepos.X + num_movepixel.Value \ 2, mousepos.Y + num_movepixel.Value \ 2)
                 Else
-                    Mouse.Move(mousepos.X - Convert.ToInt64(num_movepixel.Value) \ 2, mousepos.Y - Convert.ToInt64(num_movepixel.Value) \ 2)
+                    Mouse.Move(mousepos.X - num_movepixel.Value \ 2, mousepos.Y - num_movepixel.Value \ 2)
                 End If
             End If
         End If
@@ -144,7 +144,7 @@ Public Class Form1
 
     Private Sub num_idletime_ValueChanged(sender As Object, e As EventArgs) Handles num_idletime.ValueChanged
         ' The bar fills exactly when the nudge starts.
-        Me.pb_idle.Maximum = Convert.ToInt32(num_idletime.Value)
+        Me.pb_idle.Maximum = num_idletime.Value
     End Sub
 
     Private Sub toggleonoff()
